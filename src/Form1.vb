@@ -44,7 +44,7 @@ Public Class Form1
         Try
             Dim httpReq As HttpWebRequest
             Dim httpResp As HttpWebResponse
-            httpReq = DirectCast(WebRequest.Create("https://updates.example/discordcacheviewer/version.txt"), HttpWebRequest)
+            httpReq = DirectCast(WebRequest.Create(My.Settings.updateurl & "version.txt"), HttpWebRequest)
             httpResp = DirectCast(httpReq.GetResponse(), HttpWebResponse)
             Dim StRd As New StreamReader(httpResp.GetResponseStream())
             Dim version As String = StRd.ReadToEnd()
@@ -116,9 +116,9 @@ Public Class Form1
         Try
             image.Load(My.Settings.Letter & "/Users/" & user & "/AppData/Roaming/Discord/Cache/" & itemname)
         Catch ex As Exception
-            ' Files that are not images fail with this message; the SkipParimiter setting blanks
-            ' the preview instead of showing it.
-            If ex.Message = "Parameter is not valid." Then
+            ' Files that are not images fail with this message (Mono reports them as an
+            ' OutOfMemoryException); the SkipParimiter setting blanks the preview instead of showing it.
+            If ex.Message = "Parameter is not valid." OrElse TypeOf ex Is OutOfMemoryException Then
                 If My.Settings.SkipParimiter = True Then
                     image.Image = Nothing
                 Else : MsgBox(ex.Message)
@@ -195,9 +195,9 @@ Public Class Form1
             MsgBox("Copied!")
 
         Catch ex As Exception
-            ' Only this exact "already exists" message starts the delete-and-retry; any other
-            ' failure is just shown.
-            If ex.Message = "The file '" & copyloc & "' already exists." Then
+            ' Only the "already exists" message (.NET's or Mono's wording) starts the delete-and-retry;
+            ' any other failure is just shown.
+            If ex.Message = "The file '" & copyloc & "' already exists." OrElse ex.Message.EndsWith(". File already exists.") Then
                 My.Computer.FileSystem.DeleteFile(copyloc)
                 My.Computer.FileSystem.CopyFile(itemloc, copyloc)
                 Dim files As String() = New String() {copyloc}

@@ -1,0 +1,2 @@
+Public Class changelog
+End Class
