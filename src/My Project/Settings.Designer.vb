@@ -1,12 +1,11 @@
 Namespace My
 
-    <Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>
     Partial Friend NotInheritable Class MySettings
-        Inherits Global.System.Configuration.ApplicationSettingsBase
+        Inherits Configuration.ApplicationSettingsBase
 
         Public Shared ReadOnly Property [Default] As MySettings = CType(Synchronized(New MySettings()), MySettings)
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("C:")>
+        <Configuration.UserScopedSetting, Configuration.DefaultSettingValue("C:")>
         Public Property Letter() As String
             Get
                 Return CType(Me("Letter"), String)
@@ -16,7 +15,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("True")>
+        <Configuration.UserScopedSetting, Configuration.DefaultSettingValue("True")>
         Public Property autocheckupdates() As Boolean
             Get
                 Return CType(Me("autocheckupdates"), Boolean)
@@ -26,7 +25,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("False")>
+        <Configuration.UserScopedSetting, Configuration.DefaultSettingValue("False")>
         Public Property SkipParimiter() As Boolean
             Get
                 Return CType(Me("SkipParimiter"), Boolean)
@@ -36,7 +35,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("0")>
+        <Configuration.UserScopedSetting, Configuration.DefaultSettingValue("0")>
         Public Property nohiddenmessage1() As Integer
             Get
                 Return CType(Me("nohiddenmessage1"), Integer)
@@ -46,7 +45,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://updates.example/discordcacheviewer/")>
+        <Configuration.UserScopedSetting, Configuration.DefaultSettingValue("https://updates.example/discordcacheviewer/")>
         Public Property updateurl() As String
             Get
                 Return CType(Me("updateurl"), String)
@@ -57,13 +56,12 @@ Namespace My
         End Property
     End Class
 
-    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
+    <HideModuleName>
     Friend Module MySettingsProperty
 
-        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>
-        Friend ReadOnly Property Settings() As Global.Discord_Cache_View.My.MySettings
+        Friend ReadOnly Property Settings() As MySettings
             Get
-                Return Global.Discord_Cache_View.My.MySettings.Default
+                Return MySettings.Default
             End Get
         End Property
     End Module
