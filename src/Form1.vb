@@ -48,11 +48,12 @@ Public Class Form1
             httpResp = DirectCast(httpReq.GetResponse(), HttpWebResponse)
             Dim StRd As New StreamReader(httpResp.GetResponseStream())
             Dim version As String = StRd.ReadToEnd()
+            httpResp.Close()
             Dim currentver As String = Application.ProductVersion
 
-            If version.Contains(currentver) Then
+            If New System.Version(version) = New System.Version(currentver) Then
             Else
-                If version < currentver Then
+                If New System.Version(version) < New System.Version(currentver) Then
                     MsgBox("Update check failure. The current version number Is higher than the latest version.")
                 Else
                     Dim dialogresult As Integer = MessageBox.Show("A New version Is ready to be downloaded, ready to download?", "Update Ready", MessageBoxButtons.YesNo)
@@ -168,17 +169,23 @@ Public Class Form1
     Private Sub SaveFileDialog1_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles SaveFileDialog1.FileOk
         Dim Location As String = SaveFileDialog1.FileName
         Dim user As String = SystemInformation.UserName
+        If ListBox1.SelectedItem Is Nothing Then Exit Sub
         Dim itemname As String = ListBox1.SelectedItem.ToString
         Dim itemloc As String = My.Settings.Letter & "\users\" & user & "\AppData\Roaming\Discord\Cache\" & itemname
-        ' The file is copied as is, with ".png" added to the chosen name.
-        My.Computer.FileSystem.CopyFile(itemloc, Location & ".png")
-        SaveFileDialog1.Dispose()
-        MsgBox("Saved!")
+        ' The file is copied as is, with ".png" added to the chosen name; a failure is shown.
+        Try
+            My.Computer.FileSystem.CopyFile(itemloc, Location & ".png")
+            SaveFileDialog1.Dispose()
+            MsgBox("Saved!")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
 
     End Sub
 
     Private Sub ToolStripButton8_Click(sender As Object, e As EventArgs) Handles ToolStripButton8.Click
         Dim temploc As String = My.Computer.FileSystem.SpecialDirectories.Temp
+        If ListBox1.SelectedItem Is Nothing Then Exit Sub
         Dim itemname As String = ListBox1.SelectedItem.ToString
         Dim itemloc As String = My.Settings.Letter & "\users\" & user & "\AppData\Roaming\Discord\Cache\" & itemname
         ' The bytes are copied unchanged; only ".png" is added to the name, so "abc" becomes

@@ -50,8 +50,13 @@ Public MustInherit Class FormTest
                     ElseIf box.GetType().Name = "DialogForm" Then
                         Dim dialog = Field(box, "owner")
                         CType(Field(dialog, "fileNameComboBox"), ComboBox).Text = reply
-                        ' Posted, so that a box which the dialog's handler opens meets the next tick.
-                        box.BeginInvoke(New Action(AddressOf CType(Field(dialog, "openSaveButton"), Button).PerformClick))
+                        ' Clicked from a timer of its own, so that a box which the dialog's handler opens meets
+                        ' the next tick, and an error that the handler lets escape reaches the test.
+                        Dim click As New Timer With {.Enabled = True}
+                        AddHandler click.Tick, Sub()
+                                                   click.Dispose()
+                                                   CType(Field(dialog, "openSaveButton"), Button).PerformClick()
+                                               End Sub
                     Else
                         Continue For
                     End If

@@ -55,6 +55,9 @@ Public Class MainWindowTests
         Dim target = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Assert.Equal({"Saved!"}, Answer(Sub() Forms.Form1.ToolStripButton7.PerformClick(), target))
         Assert.Equal("a", File.ReadAllText(target & ".png"))
+        Assert.EndsWith("already exists.", Assert.Single(Answer(Sub() Forms.Form1.ToolStripButton7.PerformClick(), target)))
+        Forms.Form1.ListBox1.SelectedItem = Nothing
+        Assert.Empty(Answer(Sub() Forms.Form1.ToolStripButton7.PerformClick(), target & "b"))
     End Sub
 
     <Fact>
@@ -69,6 +72,8 @@ Public Class MainWindowTests
         File.WriteAllText(Path.Combine(cache, name), "second")
         Assert.Equal({"Copied!"}, Answer(Sub() Forms.Form1.ToolStripButton8.PerformClick()))
         Assert.Equal("second", File.ReadAllText(copy))
+        Forms.Form1.ToolStripButton2.PerformClick()
+        Assert.Empty(Answer(Sub() Forms.Form1.ToolStripButton8.PerformClick()))
     End Sub
 
     <Fact>
