@@ -13,8 +13,7 @@ Public Class Form1
         Select Case dialogresult
             Case vbNo
             Case vbYes
-                ' The 0 stored here reads as False in the launch check.
-                My.Settings.autocheckupdates = 0
+                My.Settings.autocheckupdates = False
                 My.Settings.Save()
                 MsgBox("Disabled! It can be re-enabled in settings.")
         End Select
